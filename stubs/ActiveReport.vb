@@ -232,12 +232,13 @@ Public Class ActiveReport
     Private Sub NewPage()
         Document.Pages.Add(New List(Of String))
         For Each h In mSections.OfType(Of GroupHeader).Where(Function(x) x.Active AndAlso x.Repeat)
-            PrintSection(h)
+            PrintSection(h, True)
         Next
     End Sub
 
     ' Binds the controls to their fields and summaries, raises Format, then renders the section.
-    Private Sub PrintSection(ByVal s As Section)
+    ' A header repeated on a new page keeps its group's values: the fields may hold the next group's.
+    Private Sub PrintSection(ByVal s As Section, Optional ByVal repeat As Boolean = False)
         If s.Visible AndAlso s.Controls.Count > 0 AndAlso Document.Pages.Last.Count >= mLinesPerPage Then NewPage()
         For Each c In s.Controls
             Dim t = TryCast(c, TextBox)
@@ -246,7 +247,7 @@ Public Class ActiveReport
             ElseIf t IsNot Nothing AndAlso t.SummaryType = "PageCount" Then
                 Dim start = If(t.SummaryRunning = SummaryRunning.All, 1, CType(Sections(t.SummaryGroup), GroupHeader).StartPage)
                 c.Text = CStr(Document.Pages.Count - start + 1)
-            ElseIf c.DataField <> "" Then
+            ElseIf c.DataField <> "" AndAlso Not repeat Then
                 c.Text = CStr(FieldValue(c.DataField))
             End If
         Next
