@@ -6,7 +6,7 @@ Public Class ReportTests
 
     Private Shared Function Print(ByVal args As String, Optional ByVal change As Action(Of NameValueCollection) = Nothing) As DataDynamics.ActiveReports.Document.Document
         Dim settings As New NameValueCollection
-        For Each add In XDocument.Load("SK0710.exe.config")...<appSettings>.<add>
+        For Each add In XDocument.Load(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "SK0710.exe.config"))...<appSettings>.<add>
             settings(add.@key) = add.@value
         Next
         If change IsNot Nothing Then change(settings)
