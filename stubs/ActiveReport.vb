@@ -23,7 +23,6 @@ Public Class FieldCollection
 End Class
 
 Public MustInherit Class ARControl
-    Public Name As String
     Public Text As String
     Public Visible As Boolean = True
     Public Left As Single
@@ -142,11 +141,9 @@ Public Class ActiveReport
             End If
             For Each xc In xs.Elements
                 Dim c As ARControl = Create(xc)
-                c.Name = xc.@Name
                 c.Text = xc.@Text
                 c.DataField = xc.@DataField
                 c.Visible = xc.@Visible <> "False"
-                c.Left = Val(xc.@Left)
                 If xc.@SummaryType IsNot Nothing Then
                     With CType(c, TextBox)
                         .SummaryType = xc.@SummaryType
