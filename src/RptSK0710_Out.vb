@@ -636,20 +636,20 @@ Public Class RptSK0710_Out
                 mintKISETU = .mudtSYOHN(0).mintKISETU
             Else
                 With gobjCommDB
-                    If .FncGET_MSG(87, 87) = True Then
-                        Me.Fields("SYOHNNM").Value = ""
-                        Me.Fields("MAKER").Value = 0
-                        Me.Fields("ITAK").Value = 0
-                        Me.Fields("UKIN").Value = 0
-                        Me.Fields("DKIN").Value = 0
-                        Me.Fields("COLO_NM").Value = ""
-                        Me.Fields("SIZE_NM").Value = ""
+                    ' The product fields are cleared whether or not message 87 is found.
+                    .FncGET_MSG(87, 87)
+                    Me.Fields("SYOHNNM").Value = ""
+                    Me.Fields("MAKER").Value = 0
+                    Me.Fields("ITAK").Value = 0
+                    Me.Fields("UKIN").Value = 0
+                    Me.Fields("DKIN").Value = 0
+                    Me.Fields("COLO_NM").Value = ""
+                    Me.Fields("SIZE_NM").Value = ""
 
-                        mstrHINBAN = ""
-                        mintCOLONO = 0
-                        mintSIZENO = 0
-                        mintKISETU = 0
-                    End If
+                    mstrHINBAN = ""
+                    mintCOLONO = 0
+                    mintSIZENO = 0
+                    mintKISETU = 0
                 End With
             End If
         End With

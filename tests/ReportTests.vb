@@ -98,6 +98,7 @@ Public Class ReportTests
 
         doc = Print("1", Empty("M_MSG"))
         Assert.Contains("店舗 | 3 | 部門", doc.Pages(2)(0))
+        Assert.Contains("9999999999999 | 0 | 2 | 0 | 0 | 5 | 0 | 2 | 3 | 3 | 0 | 0 | 20 | 0 | 0", String.Join(vbLf, Lines(doc)))
 
         doc = Print("1", Empty("T_ZAIKO"))
         Assert.Empty(Lines(doc))
