@@ -92,13 +92,15 @@ Public Class ReportTests
 
     <Fact>
     Public Sub MissingMastersAndEmptyStockAreHarmless()
+        ' The product missing from the master prints blank values, with or without message 87.
+        Const unknownProduct = "9999999999999 | 0 | 2 | 0 | 0 | 5 | 0 | 2 | 3 | 3 | 0 | 0 | 20 | 0 | 0"
         Dim doc = Print("1")
         Assert.Contains("店舗 | 3 | マスタ未登録", doc.Pages(2)(0))
-        Assert.Contains("9999999999999 | 0 | 2 | 0 | 0 | 5 | 0 | 2 | 3 | 3 | 0 | 0 | 20 | 0 | 0", String.Join(vbLf, Lines(doc)))
+        Assert.Contains(unknownProduct, String.Join(vbLf, Lines(doc)))
 
         doc = Print("1", Empty("M_MSG"))
         Assert.Contains("店舗 | 3 | 部門", doc.Pages(2)(0))
-        Assert.Contains("9999999999999 | 0 | 2 | 0 | 0 | 5 | 0 | 2 | 3 | 3 | 0 | 0 | 20 | 0 | 0", String.Join(vbLf, Lines(doc)))
+        Assert.Contains(unknownProduct, String.Join(vbLf, Lines(doc)))
 
         doc = Print("1", Empty("T_ZAIKO"))
         Assert.Empty(Lines(doc))
