@@ -419,7 +419,7 @@ Public Class RptSK0710_Out
     '------------------------------------------
     'メイン処理
     '------------------------------------------
-    Private Sub RptSk0710_Out_DataInitialize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.DataInitialize
+    Private Sub RptSK0710_Out_DataInitialize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.DataInitialize
         Dim mstratmp As String
 
         ' With total-page mode on, txtTotalPage counts over the whole report, and the separate
@@ -522,7 +522,7 @@ Public Class RptSK0710_Out
     ''' This runs once per record. It reads row mintI of gDBTableM, fills every field, advances
     ''' mintI only at the end and updates the progress display.
     ''' </summary>
-    Private Sub RptSk0710_Out2_FetchData(ByVal sender As Object, ByVal eArgs As DataDynamics.ActiveReports.ActiveReport.FetchEventArgs) Handles MyBase.FetchData
+    Private Sub RptSK0710_Out_FetchData(ByVal sender As Object, ByVal eArgs As DataDynamics.ActiveReports.ActiveReport.FetchEventArgs) Handles MyBase.FetchData
 
         Dim mdr As DataRow
         ' mintDitailMax is taken from gDBTableM.Rows.Count when the report object is constructed,
