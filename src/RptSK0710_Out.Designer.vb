@@ -180,6 +180,8 @@ Partial Public Class RptSK0710_Out
     Private i As Integer = 1
     Private mintGyo As Integer
     Private mintDataMax As Integer
+    ' mintDitailMax is taken from gDBTableM.Rows.Count when the report object is constructed,
+    ' not when data is read. Rows added to gDBTableM after construction are never fetched.
     Private mintDitailMax As Integer = gDBTableM.Rows.Count
     Private mintMaxPage As Integer
     Private mintPage As Integer

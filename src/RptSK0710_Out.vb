@@ -525,24 +525,13 @@ Public Class RptSK0710_Out
     Private Sub RptSK0710_Out_FetchData(ByVal sender As Object, ByVal eArgs As DataDynamics.ActiveReports.ActiveReport.FetchEventArgs) Handles MyBase.FetchData
 
         Dim mdr As DataRow
-        ' mintDitailMax is taken from gDBTableM.Rows.Count when the report object is constructed,
-        ' not when data is read. Rows added to gDBTableM after construction are never fetched.
-        Dim mintColumnNum As Integer = gDBTableM.Columns.Count
         Dim mObjArry(0) As Object
-        Dim mObjArry2(0) As Object
-
-        Dim mint As Integer = 0
-        Dim oFSTATUS As Object
 
         Dim mblnExist As Boolean
 
         Dim mdrTenpo As DataRow
-        Dim mdecDKIN As Decimal
         Dim mstrHINBAN As String
-        Dim mintCOLONO As Integer
-        Dim mintSIZENO As Integer
         Dim mintKISETU As Integer
-        Dim mintMAKER As Integer
 
         'データフィールドに設定
         If mintI > mintDitailMax - 1 Then
@@ -592,10 +581,7 @@ Public Class RptSK0710_Out
 
         ' These locals are reset on every row, so HINBAN_NM and KISETU_NM are blank or looked up
         ' with 0 when the product is not found.
-        mdecDKIN = 0
         mstrHINBAN = ""
-        mintCOLONO = 0
-        mintSIZENO = 0
         mintKISETU = 0
 
         '現在単価取得
@@ -631,8 +617,6 @@ Public Class RptSK0710_Out
                 End If
 
                 mstrHINBAN = .mudtSYOHN(0).mstrHINBAN
-                mintCOLONO = .mudtSYOHN(0).mintCOLONO
-                mintSIZENO = .mudtSYOHN(0).mintSIZENO
                 mintKISETU = .mudtSYOHN(0).mintKISETU
             Else
                 With gobjCommDB
@@ -647,8 +631,6 @@ Public Class RptSK0710_Out
                     Me.Fields("SIZE_NM").Value = ""
 
                     mstrHINBAN = ""
-                    mintCOLONO = 0
-                    mintSIZENO = 0
                     mintKISETU = 0
                 End With
             End If
