@@ -177,7 +177,7 @@ Partial Public Class RptSK0710_Out
 #End Region
 
     Private mintI As Integer = 0
-    Private i As Integer = 1
+    Private mint処理件数 As Integer = 1
     Private mintGyo As Integer
     Private mintDataMax As Integer
     ' mintDitailMax is taken from gDBTableM.Rows.Count when the report object is constructed,

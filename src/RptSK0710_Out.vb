@@ -21,7 +21,7 @@ Public Class RptSK0710_Out
         '----------------------------------------
         '処理件数カウント
         '----------------------------------------
-        i = i + 1
+        mint処理件数 = mint処理件数 + 1
 
         '------------------------------------------
         'データ1行おきに背景色を変える
@@ -501,7 +501,7 @@ Public Class RptSK0710_Out
         Me.Fields.Add("SAI_DKIN")
 
         ' This resets the counter's initial value of 1 to 0 before the first row.
-        i = 0
+        mint処理件数 = 0
         mintPage = 0
         mintGyo = 0
         mbln1LinePrint = True
@@ -669,7 +669,7 @@ Public Class RptSK0710_Out
     '------------------------------------------
     Private Sub GrpFSUB_Format(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GrpFSUB.Format
         ' The per-row counter restarts at every subtotal footer.
-        i = 0
+        mint処理件数 = 0
 
         ' The subtotal footer takes the shade the next detail row would have had. Setting Detail
         ' to that same shade means Detail_Format flips it, so the first row after the footer
