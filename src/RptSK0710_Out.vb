@@ -121,7 +121,7 @@ Public Class RptSK0710_Out
                         lbl1.Visible = True
                         lbl1From.Visible = True
                         ' "*" is replaced with a space here, keeping the text width, unlike the
-                        ' subtotal caption at 750 where it is removed.
+                        ' subtotal caption set in DataInitialize, where it is removed.
                         lbl1.Text = Replace(gudt項目Data(gudt項目Data(mintRow).mintKey).mstrName, "*", " ")
                         If gudt項目Data(mintRow).mintKey = 1 Then
                             lbl1From.Text = Format(gPara基本(gudt項目Data(mintRow).mintKey).lngFrom, "0000/00/00")
@@ -399,7 +399,7 @@ Public Class RptSK0710_Out
                                 ' The chosen radio option decides which data field breaks the
                                 ' subtotal group. This must be set here in DataInitialize, before
                                 ' any record is fetched. It must also stay in step with the
-                                ' caption at 748 and with the field filled at 852.
+                                ' subtotal caption and with the grouping field that FetchData fills.
                                 GrpHSUB.DataField = gudtラジオボタン項目Data(mintRow).mstrSumNm1
                                 ' The group name and option name are joined with two spaces.
                                 lbl11.Text = gudtラジオボタン項目Data(mintRow).mstrGbxNm & Space(2) & gudtラジオボタン項目Data(mintRow).mstrRbnNm1
