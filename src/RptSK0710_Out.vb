@@ -606,12 +606,12 @@ Public Class RptSK0710_Out
                 ' takes the text stored on the product. Size works the same way with group 6. Both
                 ' get a trailing ",".
                 If gintColor_Select = 0 Then
-                    Me.Fields("COLO_NM").Value = gfncその他名取得(8, .mudtSYOHN(0).mintCOLONO).ToString & ","
+                    Me.Fields("COLO_NM").Value = gfncその他名取得(8, .mudtSYOHN(0).mintCOLONO) & ","
                 Else
                     Me.Fields("COLO_NM").Value = .mudtSYOHN(0).mstrCOLOR & ","
                 End If
                 If gintSize_Select = 0 Then
-                    Me.Fields("SIZE_NM").Value = gfncその他名取得(6, .mudtSYOHN(0).mintSIZENO).ToString & ","
+                    Me.Fields("SIZE_NM").Value = gfncその他名取得(6, .mudtSYOHN(0).mintSIZENO) & ","
                 Else
                     Me.Fields("SIZE_NM").Value = .mudtSYOHN(0).mstrSSIZE & ","
                 End If
@@ -642,7 +642,7 @@ Public Class RptSK0710_Out
 
         Me.Fields("ZEN_TANA_KOSU").Value = Format(mdr.Item("SZAI_TA_KOSU"), "####,##0")
         Me.Fields("SIIRE_KOSU").Value = Format(CDec(mdr.Item("SSIR_KOSU")) + CDec(mdr.Item("SSIR_B_KOSU")) + CDec(mdr.Item("SSIR_N_KOSU")), "####,##0")
-        Me.Fields("FURI_KOSU").Value = Format(CDec(mdr.Item("SIDO_KOSU")), "####,##0")
+        Me.Fields("FURI_KOSU").Value = Format(mdr.Item("SIDO_KOSU"), "####,##0")
         ' Sales are SURI_KOSU plus SURI_N_KOSU.
         Me.Fields("URI_KOSU").Value = Format(CDec(mdr.Item("SURI_KOSU")) + CDec(mdr.Item("SURI_N_KOSU")), "####,##0")
         Me.Fields("TYU_KOSU").Value = Format(mdr.Item("EZAI_TY_KOSU"), "####,##0")
